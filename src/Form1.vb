@@ -119,14 +119,14 @@ Public Class Form1
             If FullFileName.Length >= SearchPrefix.Length AndAlso SearchPrefix = FullFileName.Substring(0, SearchPrefix.Length) Then
                 ValidFileName = True
             Else
-                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + "\" + e.Name)
+                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                 ValidFileName = False
             End If
 
             ' With name "IMG_0001" and suffix "01", this compares Substring(6, 2) = "01". A name
             ' failing both prefix and suffix logs "No Match" twice.
             If Not (FullFileName.Length >= SearchSuffix.Length AndAlso SearchSuffix = FullFileName.Substring((FullFileName.Length - SearchSuffix.Length), SearchSuffix.Length)) Then
-                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + "\" + e.Name)
+                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                 ValidFileName = False
             End If
         Else
@@ -191,14 +191,14 @@ Public Class Form1
                     Do
                         If OK = True Then
                             System.Threading.Thread.Sleep(500)
-                            If IsValidImage(txtFolder.Text + "\" + e.Name) Then
+                            If IsValidImage(txtFolder.Text + Path.DirectorySeparatorChar + e.Name) Then
                                 OK = False
-                                Dim prop() As Imaging.PropertyItem = Image.FromFile(txtFolder.Text + "\" + e.Name).PropertyItems
+                                Dim prop() As Imaging.PropertyItem = Image.FromFile(txtFolder.Text + Path.DirectorySeparatorChar + e.Name).PropertyItems
                                 ' Column order is relied on by Timer1_Tick: 0 is the queue time, 1
                                 ' the full path, 2 the processed flag, 3 the bare file name used
                                 ' for the copy destination.
-                                datagridImages.Rows.Add(Now(), txtFolder.Text + "\" + e.Name, False, e.Name)
-                                lstLog.Items.Add((TimeOfDay) + " - File Added:  " + txtFolder.Text + "\" + e.Name)
+                                datagridImages.Rows.Add(Now(), txtFolder.Text + Path.DirectorySeparatorChar + e.Name, False, e.Name)
+                                lstLog.Items.Add((TimeOfDay) + " - File Added:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                             End If
                         End If
                         loopCount = loopCount + 1
@@ -225,12 +225,12 @@ Public Class Form1
             If FullFileName.Length >= SearchPrefix.Length AndAlso SearchPrefix = FullFileName.Substring(0, SearchPrefix.Length) Then
                 ValidFileName = True
             Else
-                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + "\" + e.Name)
+                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                 ValidFileName = False
             End If
 
             If Not (FullFileName.Length >= SearchSuffix.Length AndAlso SearchSuffix = FullFileName.Substring((FullFileName.Length - SearchSuffix.Length), SearchSuffix.Length)) Then
-                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + "\" + e.Name)
+                lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                 ValidFileName = False
             End If
         Else
@@ -289,11 +289,11 @@ Public Class Form1
                     Do
                         If OK = True Then
                             System.Threading.Thread.Sleep(500)
-                            If IsValidImage(txtFolder.Text + "\" + e.Name) Then
+                            If IsValidImage(txtFolder.Text + Path.DirectorySeparatorChar + e.Name) Then
                                 OK = False
-                                Dim prop() As Imaging.PropertyItem = Image.FromFile(txtFolder.Text + "\" + e.Name).PropertyItems
-                                datagridImages.Rows.Add(Now(), txtFolder.Text + "\" + e.Name, False, e.Name)
-                                lstLog.Items.Add((TimeOfDay) + " - File Added:  " + txtFolder.Text + "\" + e.Name)
+                                Dim prop() As Imaging.PropertyItem = Image.FromFile(txtFolder.Text + Path.DirectorySeparatorChar + e.Name).PropertyItems
+                                datagridImages.Rows.Add(Now(), txtFolder.Text + Path.DirectorySeparatorChar + e.Name, False, e.Name)
+                                lstLog.Items.Add((TimeOfDay) + " - File Added:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                             End If
                         End If
                         loopCount = loopCount + 1
@@ -448,11 +448,11 @@ Public Class Form1
                                 ImageH = ResizedImage.Height
                                 If chkResize.Checked = True Then
                                     ResizedImage = New Bitmap(Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value), GetNewSize(ImageW, ImageH))
-                                    ResizedImage.Save(txtCopyTo.Text + "\" + datagridImages.Rows(RowCount).Cells(3).Value)
+                                    ResizedImage.Save(txtCopyTo.Text + Path.DirectorySeparatorChar + datagridImages.Rows(RowCount).Cells(3).Value)
                                 Else
-                                    File.Copy(datagridImages.Rows(RowCount).Cells(1).Value, txtCopyTo.Text + "\" + datagridImages.Rows(RowCount).Cells(3).Value)
+                                    File.Copy(datagridImages.Rows(RowCount).Cells(1).Value, txtCopyTo.Text + Path.DirectorySeparatorChar + datagridImages.Rows(RowCount).Cells(3).Value)
                                 End If
-                                lstLog.Items.Add((TimeOfDay) + " - Copy To:  " + txtCopyTo.Text + "\" + datagridImages.Rows(RowCount).Cells(3).Value)
+                                lstLog.Items.Add((TimeOfDay) + " - Copy To:  " + txtCopyTo.Text + Path.DirectorySeparatorChar + datagridImages.Rows(RowCount).Cells(3).Value)
                                 datagridImages.Rows(RowCount).Cells(2).Value = True
                                 ResizedImage.Dispose()
                             Catch ex As Exception
