@@ -52,17 +52,17 @@ Module Harness
     End Function
 
     ''' <summary>
-    ''' Runs show, which opens a modal dialog, and presses the dialog's OK once choose has had the
-    ''' dialog behind it (Mono's dialogs are forms).
+    ''' Runs show, which opens a modal dialog, and presses the OK of each dialog it opens (Mono's
+    ''' dialogs are forms), once choose has had the first common dialog behind its form.
     ''' </summary>
-    Sub Accept(show As Action, Optional choose As Action(Of CommonDialog) = Nothing)
+    Sub Accept(show As Action, Optional choose As Action(Of Object) = Nothing)
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick,
             Sub()
-                Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing)
+                Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing)
                 If dialog Is Nothing Then Return
-                timer.Stop()
-                choose?.Invoke(dialog.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog))
+                Dim owner = dialog.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If owner IsNot Nothing Then choose?.Invoke(owner.GetValue(dialog)) : choose = Nothing
                 dialog.AcceptButton.PerformClick()
             End Sub
         timer.Start()
