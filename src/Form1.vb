@@ -685,7 +685,7 @@ Public Class Form1
         DestinationOptions()
     End Sub
 
-    Private Sub txtCopyTo_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtCopyTo_TextChanged(sender As Object, e As EventArgs) Handles txtCopyTo.TextChanged
         Try
             If Directory.Exists(txtCopyTo.Text) Then
                 'Destination Ok
