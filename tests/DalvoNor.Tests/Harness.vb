@@ -53,16 +53,16 @@ Module Harness
 
     ''' <summary>
     ''' Runs show, which opens a modal dialog, and presses the OK of each dialog it opens (Mono's
-    ''' dialogs are forms), once choose has had the first common dialog behind its form.
+    ''' dialogs are forms), once choose has had the first one.
     ''' </summary>
-    Sub Accept(show As Action, Optional choose As Action(Of Object) = Nothing)
+    Sub Accept(show As Action, Optional choose As Action(Of Form) = Nothing)
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick,
             Sub()
                 Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing)
                 If dialog Is Nothing Then Return
-                Dim owner = dialog.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If owner IsNot Nothing Then choose?.Invoke(owner.GetValue(dialog)) : choose = Nothing
+                choose?.Invoke(dialog)
+                choose = Nothing
                 dialog.AcceptButton.PerformClick()
             End Sub
         timer.Start()
