@@ -193,7 +193,9 @@ Public Class Form1
                             System.Threading.Thread.Sleep(500)
                             If IsValidImage(txtFolder.Text + Path.DirectorySeparatorChar + e.Name) Then
                                 OK = False
-                                Dim prop() As Imaging.PropertyItem = Image.FromFile(txtFolder.Text + Path.DirectorySeparatorChar + e.Name).PropertyItems
+                                Using newImage As Image = Image.FromFile(txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
+                                    Dim prop() As Imaging.PropertyItem = newImage.PropertyItems
+                                End Using
                                 ' Column order is relied on by Timer1_Tick: 0 is the queue time, 1
                                 ' the full path, 2 the processed flag, 3 the bare file name used
                                 ' for the copy destination.
@@ -291,7 +293,9 @@ Public Class Form1
                             System.Threading.Thread.Sleep(500)
                             If IsValidImage(txtFolder.Text + Path.DirectorySeparatorChar + e.Name) Then
                                 OK = False
-                                Dim prop() As Imaging.PropertyItem = Image.FromFile(txtFolder.Text + Path.DirectorySeparatorChar + e.Name).PropertyItems
+                                Using newImage As Image = Image.FromFile(txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
+                                    Dim prop() As Imaging.PropertyItem = newImage.PropertyItems
+                                End Using
                                 datagridImages.Rows.Add(Now(), txtFolder.Text + Path.DirectorySeparatorChar + e.Name, False, e.Name)
                                 lstLog.Items.Add((TimeOfDay) + " - File Added:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                             End If
@@ -412,6 +416,7 @@ Public Class Form1
     Function IsValidImage(ByVal filename As String) As Boolean
         Try
             Dim newImage As System.Drawing.Image = System.Drawing.Image.FromFile(filename)
+            newImage.Dispose()
         Catch ex As System.OutOfMemoryException
             ' Image.FromFile throws an OutOfMemoryException 
             ' if the file does not have a valid image format or 
@@ -442,12 +447,17 @@ Public Class Form1
                             Try
                                 ' The full image is decoded even when not resizing, only to read
                                 ' its width and height.
-                                ResizedImage = New Bitmap(Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value))
+                                Using Source As Image = Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value)
+                                    ResizedImage = New Bitmap(Source)
+                                End Using
                                 Dim ImageW, ImageH As Integer
                                 ImageW = ResizedImage.Width
                                 ImageH = ResizedImage.Height
                                 If chkResize.Checked = True Then
-                                    ResizedImage = New Bitmap(Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value), GetNewSize(ImageW, ImageH))
+                                    ResizedImage.Dispose()
+                                    Using Source As Image = Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value)
+                                        ResizedImage = New Bitmap(Source, GetNewSize(ImageW, ImageH))
+                                    End Using
                                     ResizedImage.Save(txtCopyTo.Text + Path.DirectorySeparatorChar + datagridImages.Rows(RowCount).Cells(3).Value)
                                 Else
                                     File.Copy(datagridImages.Rows(RowCount).Cells(1).Value, txtCopyTo.Text + Path.DirectorySeparatorChar + datagridImages.Rows(RowCount).Cells(3).Value)
@@ -467,7 +477,10 @@ Public Class Form1
 
                         'Print File
                         If cbPrint.Checked = True Then
+                            Dim LastPicture As Image = PrintPicture
                             PrintPicture = Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value)
+                            ' The picture printed before is released; this one stays for btnPrint.
+                            If LastPicture IsNot Nothing Then LastPicture.Dispose()
                             PrintDialog1.PrinterSettings = My.Settings.SavedPrinterSettings
                             PageSetupDialog1.PageSettings = My.Settings.SavedPageSettings
                             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings

@@ -1,4 +1,5 @@
 Imports System.Drawing.Printing
+Imports System.Reflection
 
 Public Class PrintTests
 
@@ -27,6 +28,7 @@ Public Class PrintTests
             ' Fit: the whole width, centred from top to bottom.
             form.optFit.Checked = True
             Dim fit = print("fit.png")
+            Dim fitPicture As Image = GetType(Form1).GetField("PrintPicture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
             Assert.Equal(3, form.PrintDocument1.PrinterSettings.Copies)
             Assert.True(blue(fit, 2, 584) AndAlso blue(fit, 824, 584))
             Assert.False(blue(fit, 413, 430) OrElse blue(fit, 413, 740))
@@ -35,6 +37,8 @@ Public Class PrintTests
             form.optFill.Checked = True
             Dim fill = print("fill.png")
             Assert.True(blue(fill, 20, 20) AndAlso blue(fill, 806, 1148))
+            ' The picture printed before is released.
+            Assert.Throws(Of ArgumentException)(Function() fitPicture.Width)
 
             ' Center with a border of 100: 50 on each side.
             form.optCenter.Checked = True
