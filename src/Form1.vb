@@ -422,6 +422,10 @@ Public Class Form1
             ' if the file does not have a valid image format or 
             ' GDI+ does not support the pixel format of the file.
             Return False
+        Catch ex As IOException
+            ' A file that is gone, or still held by its writer, is polled again like one that
+            ' does not decode yet.
+            Return False
         End Try
         Return True
     End Function
