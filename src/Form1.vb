@@ -482,7 +482,14 @@ Public Class Form1
                         'Print File
                         If cbPrint.Checked = True Then
                             Dim LastPicture As Image = PrintPicture
-                            PrintPicture = Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value)
+                            Try
+                                PrintPicture = Image.FromFile(datagridImages.Rows(RowCount).Cells(1).Value)
+                            Catch ex As Exception
+                                ' A file removed before it is due is logged, and its row is done.
+                                lstLog.Items.Add((TimeOfDay) + " - ERROR:  Could not print:  " + datagridImages.Rows(RowCount).Cells(1).Value)
+                                datagridImages.Rows(RowCount).Cells(2).Value = True
+                                Continue For
+                            End Try
                             ' The picture printed before is released; this one stays for btnPrint.
                             If LastPicture IsNot Nothing Then LastPicture.Dispose()
                             PrintDialog1.PrinterSettings = My.Settings.SavedPrinterSettings

@@ -46,6 +46,15 @@ Public Class PrintTests
             Dim center = print("center.png")
             Assert.True(blue(center, 60, 584) AndAlso blue(center, 766, 584))
             Assert.False(blue(center, 40, 584) OrElse blue(center, 786, 584) OrElse blue(center, 413, 450))
+
+            ' A picture removed while the gate holds it back: logged, and the row is done.
+            form.ValratoOK.Checked = False
+            WritePicture(Path.Combine(folder, "gone.png"), 300, 100)
+            Assert.True(WaitFor(Function() form.datagridImages.RowCount = 4))
+            File.Delete(Path.Combine(folder, "gone.png"))
+            form.ValratoOK.Checked = True
+            Assert.True(WaitFor(Function() form.datagridImages.Rows(3).Cells(2).Value = True))
+            Assert.True(Logged(form, " - ERROR:  Could not print:  " + Path.Combine(folder, "gone.png")))
         End Using
     End Sub
 
