@@ -89,8 +89,9 @@ Public Class Form1
 
     'Sub to test print
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
-        ' PrintPage draws PrintPicture, which is only loaded in Timer1_Tick; a test print needs a
-        ' picture printed there first.
+        ' PrintPage draws PrintPicture, which is only loaded in Timer1_Tick; until a picture is
+        ' printed there, a test print does nothing.
+        If PrintPicture Is Nothing Then Exit Sub
         PrintDialog1.PrinterSettings = My.Settings.SavedPrinterSettings
         PageSetupDialog1.PageSettings = My.Settings.SavedPageSettings
         PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings

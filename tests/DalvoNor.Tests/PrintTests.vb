@@ -25,6 +25,10 @@ Public Class PrintTests
                         End Function
             Dim blue = Function(page As Bitmap, x As Integer, y As Integer) page.GetPixel(x, y).ToArgb() = Color.Blue.ToArgb()
 
+            ' The hidden test print, before any picture has been printed: nothing to print.
+            form.btnPrint.Visible = True
+            form.btnPrint.PerformClick()
+
             ' Fit: the whole width, centred from top to bottom.
             form.optFit.Checked = True
             Dim fit = print("fit.png")
