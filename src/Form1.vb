@@ -80,9 +80,13 @@ Public Class Form1
     ' Assign txt to folderwatch
     Private Sub txtFolder_TextChanged(sender As Object, e As EventArgs) Handles txtFolder.TextChanged
         Dim watchFolder As New DirectoryInfo(txtFolder.Text)
-        ' Setting Path to an empty or missing directory throws ArgumentException, so this text
-        ' must hold an existing folder.
-        FileSystemWatcher1.Path = txtFolder.Text
+        ' Setting Path to an empty or missing directory throws ArgumentException; the watcher then
+        ' keeps its folder, and Form1_Load goes on with the other settings.
+        Try
+            FileSystemWatcher1.Path = txtFolder.Text
+        Catch ex As ArgumentException
+            lstLog.Items.Add((TimeOfDay) + " - ERROR:  Check folder to watch is reachable")
+        End Try
         My.Settings.SavedFolderPath = txtFolder.Text
         My.Settings.Save()
     End Sub

@@ -103,6 +103,15 @@ Public Class FormTests
         Using form = Open(again:=True)
             Assert.Equal({watched, target}, {form.txtFolder.Text, form.txtCopyTo.Text})
         End Using
+
+        ' A watched folder that is gone at the next start: the other settings still load.
+        Directory.Delete(watched)
+        Dim restarted As Form1 = Nothing
+        Accept(Sub() restarted = Open(again:=True))
+        Using restarted
+            Assert.Equal(target, restarted.txtCopyTo.Text)
+            Assert.True(restarted.cbCopy.Checked AndAlso restarted.Timer1.Enabled)
+        End Using
     End Sub
 
     <Fact>
