@@ -23,6 +23,8 @@ Public Class Form1
             txtFolder.Text = My.Settings.SavedFolderPath
             txtCopyTo.Text = My.Settings.SavedCopyFolder
             txtDebug.Text = My.Settings.SavedTemp
+            ' SavedCopyFolder is already blank here: DestinationOptions saves the empty txtCopyTo
+            ' when InitializeComponent checks chkResize. SavedTemp keeps the folder from the last close.
             txtCopyTo.Text = My.Settings.SavedTemp
 
             cbCopy.Checked = My.Settings.SavedCopyTo
