@@ -68,14 +68,12 @@ Public Class Form1
     'Browse for Hot Folder
     Private Sub btnSelectFolder_Click(sender As Object, e As EventArgs) Handles btnSelectFolder.Click
         Dim folderBrowserDialog1 As New FolderBrowserDialog
-        Dim selectedPath As Environment.SpecialFolder
         folderBrowserDialog1.ShowNewFolderButton = True
         If folderBrowserDialog1.ShowDialog = DialogResult.OK Then
             txtFolder.Text = folderBrowserDialog1.SelectedPath
             lstLog.Items.Add((TimeOfDay) + " - Monitoring:  " + txtFolder.Text)
             My.Settings.SavedFolderPath = txtFolder.Text
             My.Settings.Save()
-            selectedPath = folderBrowserDialog1.RootFolder
         End If
     End Sub
 
@@ -704,14 +702,12 @@ Public Class Form1
 
     Private Sub btnCopyTo_Click(sender As Object, e As EventArgs) Handles btnCopyTo.Click
         Dim folderBrowserDialog1 As New FolderBrowserDialog
-        Dim selectedPath As Environment.SpecialFolder
         folderBrowserDialog1.ShowNewFolderButton = True
         If folderBrowserDialog1.ShowDialog = DialogResult.OK Then
             txtCopyTo.Text = folderBrowserDialog1.SelectedPath
             My.Settings.SavedCopyFolder = txtCopyTo.Text
             My.Settings.Save()
             txtDebug.Text = My.Settings.SavedCopyFolder
-            selectedPath = folderBrowserDialog1.RootFolder
         End If
         DestinationOptions()
     End Sub
