@@ -339,7 +339,6 @@ Public Class Form1
                 Ratio = (ImageW / fRatio)
                 ImageH = CInt(Ratio)
                 Ypos = CInt(e.Graphics.VisibleClipBounds.Height / 2 - ImageH / 2)
-                Dim PageSize = e.PageBounds.Height
             Else
                 ImageH = CInt(e.Graphics.VisibleClipBounds.Height)
                 Ratio = (ImageH * fRatio)
@@ -356,7 +355,6 @@ Public Class Form1
                 Ratio = (ImageW / fRatio)
                 ImageH = CInt(Ratio)
                 Ypos = CInt(e.Graphics.VisibleClipBounds.Height / 2 - ImageH / 2)
-                Dim PageSize = e.PageBounds.Height
             Else
                 ImageH = CInt(e.Graphics.VisibleClipBounds.Height)
                 Ratio = (ImageH * fRatio)
@@ -370,7 +368,6 @@ Public Class Form1
                 ImageH = CInt(Ratio)
                 Xpos = CInt(e.Graphics.VisibleClipBounds.Width / 2 - ImageW / 2)
                 Ypos = CInt(e.Graphics.VisibleClipBounds.Height / 2 - ImageH / 2)
-                Dim PageSize = e.PageBounds.Height
             Else
                 ImageH = CInt(e.Graphics.VisibleClipBounds.Height - CSng(txtBorder.Value))
                 Ratio = (ImageH * fRatio)
@@ -635,13 +632,10 @@ Public Class Form1
     End Function
 
     Public Function PrinterOK()
-        Dim PrinterName As Object
-        PrinterName = txtPrinter.Text
-
         If cbPrint.Checked = True Then
             Try
                 Dim pd As New PrintDocument
-                pd.PrinterSettings.PrinterName = PrinterName
+                pd.PrinterSettings.PrinterName = txtPrinter.Text
                 Dim x = pd.PrinterSettings.PaperSizes.Count
                 ' IsValid is False when PrinterName does not match an installed printer. With
                 ' printing unchecked, this always returns False without touching the indicators.
