@@ -110,7 +110,7 @@ Public Class Form1
     Private Sub OnCreated(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Created
         Dim Extension As String = System.IO.Path.GetExtension(e.Name)
         Dim OK, Candidate, ValidFileName As Boolean
-        Dim FullFileName As String = System.IO.Path.GetFileNameWithoutExtension(e.Name)
+        Dim NameWithoutExtension As String = System.IO.Path.GetFileNameWithoutExtension(e.Name)
         ' The watcher's SynchronizingObject is the form, so this handler runs on the UI thread.
         ' The form does not respond during this sleep or the polling below.
         System.Threading.Thread.Sleep(1000)
@@ -121,7 +121,7 @@ Public Class Form1
             Dim SearchSuffix As String = Trim(txtSuffix.Text)
             ' Matching uses the name without its extension. An empty prefix matches every name.
             ' The Length guard keeps Substring from throwing on names shorter than the prefix.
-            If FullFileName.Length >= SearchPrefix.Length AndAlso SearchPrefix = FullFileName.Substring(0, SearchPrefix.Length) Then
+            If NameWithoutExtension.Length >= SearchPrefix.Length AndAlso SearchPrefix = NameWithoutExtension.Substring(0, SearchPrefix.Length) Then
                 ValidFileName = True
             Else
                 lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
@@ -130,7 +130,7 @@ Public Class Form1
 
             ' With name "IMG_0001" and suffix "01", this compares Substring(6, 2) = "01". A name
             ' failing both prefix and suffix logs "No Match" twice.
-            If Not (FullFileName.Length >= SearchSuffix.Length AndAlso SearchSuffix = FullFileName.Substring((FullFileName.Length - SearchSuffix.Length), SearchSuffix.Length)) Then
+            If Not (NameWithoutExtension.Length >= SearchSuffix.Length AndAlso SearchSuffix = NameWithoutExtension.Substring((NameWithoutExtension.Length - SearchSuffix.Length), SearchSuffix.Length)) Then
                 lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                 ValidFileName = False
             End If
@@ -221,7 +221,7 @@ Public Class Form1
     Private Sub OnChanged(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Changed
         Dim Extension As String = System.IO.Path.GetExtension(e.Name)
         Dim OK, Candidate, ValidFileName As Boolean
-        Dim FullFileName As String = System.IO.Path.GetFileNameWithoutExtension(e.Name)
+        Dim NameWithoutExtension As String = System.IO.Path.GetFileNameWithoutExtension(e.Name)
 
         System.Threading.Thread.Sleep(1000)
 
@@ -229,14 +229,14 @@ Public Class Form1
         If chkPrefix.Checked = True Then
             Dim SearchPrefix As String = Trim(txtPrefix.Text)
             Dim SearchSuffix As String = Trim(txtSuffix.Text)
-            If FullFileName.Length >= SearchPrefix.Length AndAlso SearchPrefix = FullFileName.Substring(0, SearchPrefix.Length) Then
+            If NameWithoutExtension.Length >= SearchPrefix.Length AndAlso SearchPrefix = NameWithoutExtension.Substring(0, SearchPrefix.Length) Then
                 ValidFileName = True
             Else
                 lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                 ValidFileName = False
             End If
 
-            If Not (FullFileName.Length >= SearchSuffix.Length AndAlso SearchSuffix = FullFileName.Substring((FullFileName.Length - SearchSuffix.Length), SearchSuffix.Length)) Then
+            If Not (NameWithoutExtension.Length >= SearchSuffix.Length AndAlso SearchSuffix = NameWithoutExtension.Substring((NameWithoutExtension.Length - SearchSuffix.Length), SearchSuffix.Length)) Then
                 lstLog.Items.Add((TimeOfDay) + " - No Match:  " + txtFolder.Text + Path.DirectorySeparatorChar + e.Name)
                 ValidFileName = False
             End If
