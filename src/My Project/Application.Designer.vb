@@ -1,6 +1,6 @@
 Namespace My
 
-    ' The start: the application framework that MyType WindowsForms expects, with Form1 as its
+    ' The application framework that MyType WindowsForms expects, with Form1 as its
     ' main form. The program ends when Form1 closes.
     Partial Friend Class MyApplication
 

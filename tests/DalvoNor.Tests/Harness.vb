@@ -9,7 +9,7 @@ Module Harness
 
     ''' <summary>
     ''' With pastGate, the test's own call checks ValratoOK and stops Timer2, so the expired trial
-    ''' does not stop the jobs.
+    ''' does not stop copying and printing.
     ''' </summary>
     Function Open(Optional pastGate As Boolean = True, Optional again As Boolean = False) As Form1
         If Not again Then DalvoNor.My.Settings.Reset()

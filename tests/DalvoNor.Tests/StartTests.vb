@@ -1,7 +1,7 @@
 Public Class StartTests
 
     <Fact>
-    Sub OpensWithItsTitleAndTheExpiredTrialStopsTheJobs()
+    Sub OpensWithItsTitleAndShowsTheExpiredTrial()
         Using form = Open(pastGate:=False)
             Assert.Equal("DalvoNor - Hot Folder 2.1", form.Text)
             form.Ping("dalvonor")
